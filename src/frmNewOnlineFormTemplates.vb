@@ -242,6 +242,13 @@ Public Class frmNewOnlineFormTemplates
 
 
     Private Sub ClearBindings()
+        ' Under Mono a cleared binding still answers its control's Validating event and would go on
+        ' writing into the field it was bound to, so it is told to stop writing first.
+        For Each c As Control In {cmbDBColumns, txtFieldName, cmbFieldType, txtDefaultValue, cmbCustomFieldType, chkFillable, chkRequired, txtQuestion, txtOption, numQuestionOrder, numTabNumber}
+            For Each b As Binding In c.DataBindings
+                b.DataSourceUpdateMode = DataSourceUpdateMode.Never
+            Next
+        Next
         cmbDBColumns.DataBindings.Clear()
         txtFieldName.DataBindings.Clear()
         cmbFieldType.DataBindings.Clear()
