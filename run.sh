@@ -36,9 +36,10 @@ if ! listening "$ftp_port"; then
 fi
 
 export DISPLAY=${DISPLAY:-:99}
-if [ ! -e "/tmp/.X11-unix/X${DISPLAY#:}" ]; then
-  Xvfb "$DISPLAY" -screen 0 1280x800x24 >/dev/null 2>&1 &
-  sleep 2
+if ! xdpyinfo >/dev/null 2>&1; then
+  Xvfb "$DISPLAY" -screen 0 1280x800x24 >"$run/xvfb.log" 2>&1 &
+  for _ in $(seq 30); do xdpyinfo >/dev/null 2>&1 && break; sleep 1; done
+  xdpyinfo >/dev/null 2>&1 || { echo "display $DISPLAY did not open" >&2; exit 1; }
 fi
 
 case "${1:-}" in
