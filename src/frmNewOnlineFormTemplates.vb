@@ -203,7 +203,7 @@ Public Class frmNewOnlineFormTemplates
     End Sub
 
     Private Sub GdViewer1_MouseUp(sender As Object, e As MouseEventArgs) Handles GdViewer1.MouseUp
-        If GdViewer1.IsRect Then
+        If GdViewer1.IsRect AndAlso GdViewer1.MouseMode = ViewerMouseMode.MouseModeAreaSelection Then
             Dim rect = New RectangleF
             GdViewer1.GetRectCoordinatesOnDocumentInches(rect.X, rect.Y, rect.Width, rect.Height)
             ' Region names are always key - 1. Right after the add in Button1_Click, the new
@@ -354,6 +354,7 @@ Public Class frmNewOnlineFormTemplates
                 dbHandle.AddParameter("@Path", IO.Path.GetFileName(templateFile))
                 dbHandle.ExecuteNonQuery()
                 FormID = dbHandle.LastInsertedID
+                existingID = FormID
             Else
                 If newTemplate Then
                     dbHandle.Query("UPDATE Eforms_Templates SET `Path`=@Path, `Name`=@Name WHERE `ID`=@ID;")
@@ -423,6 +424,7 @@ Public Class frmNewOnlineFormTemplates
                     "ftp://" & TELSAREX.Helpers.Helpers.ToInsecureString(Sponsor_Profile.s_ServerAddress) & "/" & serverFilePath,
                     "Could Not Upload Attachments."
                 ) Then
+                    newTemplate = False
                     MessageBox.Show("Saved Successfully")
                 End If
 
@@ -432,6 +434,7 @@ Public Class frmNewOnlineFormTemplates
 
 
         Catch ex As Exception
+            dbHandle.Close()
             MessageBox.Show("Error could not save.")
 
         End Try

@@ -58,6 +58,8 @@ Public Class JobTests
         Using frm = OpenForm()
             LoadPdf(frm, MakePdf(1))
             AddField(frm, 0, 0)
+            ' A click beside it, now in pan mode, adds nothing.
+            Drag(frm, 150, 150, 150, 150)
             Dim field = Fields(frm)(1)
             Assert.Equal(1, field.PageNumber)
             Assert.Equal(frm.GdViewer1.Regions.Single().Box, field.FieldLocation)
@@ -117,7 +119,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub SaveWritesTheTemplateAndItsFieldsAndUploadsThePdf()
-        Dim pdf = MakePdf(1)
+        Dim pdf = MakePdf(1), savedPath As String
         Using frm = OpenForm()
             LoadPdf(frm, pdf)
             frm.txtTemplateName.Text = " Intake "
@@ -136,10 +138,13 @@ Public Class JobTests
             frm.cmbCustomFieldType.SelectedValue = 2
             frm.ValidateChildren()
             Assert.Equal({"Saved Successfully"}, Dialogs(AddressOf frm.btnSave.PerformClick))
+            savedPath = Sql(Sponsor, "SELECT `Path` FROM Eforms_Templates;").Rows(0)("Path")
+            ' Saving again updates the same template and uploads nothing more.
+            Assert.Equal({"Saved Successfully"}, Dialogs(AddressOf frm.btnSave.PerformClick))
         End Using
 
         Dim template = Sql(Sponsor, "SELECT * FROM Eforms_Templates;").Rows.Cast(Of DataRow).Single()
-        Assert.Equal("Intake", template("Name"))
+        Assert.Equal({"Intake", savedPath}, {template("Name"), template("Path")})
         Dim copy = IO.Path.GetTempFileName()
         NetworkHelpers.download_files(UCase(Sponsor_Profile.s_sSponsorPrefix) & "/TEMPLATES/" & template("Path"), copy)
         Assert.Equal(IO.File.ReadAllBytes(pdf), IO.File.ReadAllBytes(copy))
