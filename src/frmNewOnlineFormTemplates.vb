@@ -22,7 +22,7 @@ Public Class frmNewOnlineFormTemplates
         existingID = ID
         MyBase.Show()
     End Sub
-    Private Sub frmManageOnlineFormTemplates_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmNewOnlineFormTemplates_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This part of the code registers the KEY to avoid the ANY PRINTING WATERMARK.
         Dim lman = New LicenseManager
         lman.RegisterKEY(Sponsor_Profile.s_GDLicense)
@@ -187,7 +187,7 @@ Public Class frmNewOnlineFormTemplates
         reloadRegions(GdViewer1.CurrentPage)
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnField.Click
+    Private Sub btnField_Click(sender As Object, e As EventArgs) Handles btnField.Click
         ' Unbinding first stops the edit controls from writing into the previously selected field.
         ' It also avoids adding a second binding to the same property, which WinForms rejects.
         ClearBindings()
@@ -206,7 +206,7 @@ Public Class frmNewOnlineFormTemplates
         If GdViewer1.IsRect AndAlso GdViewer1.MouseMode = ViewerMouseMode.MouseModeAreaSelection Then
             Dim rect = New RectangleF
             GdViewer1.GetRectCoordinatesOnDocumentInches(rect.X, rect.Y, rect.Width, rect.Height)
-            ' Region names are always key - 1. Right after the add in Button1_Click, the new
+            ' Region names are always key - 1. Right after the add in btnField_Click, the new
             ' field's key is Count, so its name is Count - 1.
             GdViewer1.AddRegionInches(form.lstFormFields.Count - 1, rect.X, rect.Y, rect.Width, rect.Height, ForegroundMixMode.ForegroundMixModeMASKPEN, Color.Red)
 
